@@ -27,6 +27,14 @@ Public Class Frmmain
         Catch
         End Try
     End Sub
+    Private Sub savepic()
+        Try
+            ' Writes the rotated picture back to its file; a request made while the worker is
+            ' still busy is dropped, as in reduceram.
+            FlSave.RunWorkerAsync()
+        Catch
+        End Try
+    End Sub
     Private Sub AutoLO()
         With Pic1
             ' Scrolling is turned off while bounds are set, so positions are measured from the
@@ -238,6 +246,7 @@ Public Class Frmmain
             Pic1.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
             AutoLO()
             Pic1.Refresh()
+            savepic()
         End If
     End Sub
 
@@ -421,6 +430,7 @@ Public Class Frmmain
         Pic1.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
         AutoLO()
         Pic1.Refresh()
+        savepic()
     End Sub
 
     Private Sub btnset_MouseEnter(sender As Object, e As EventArgs) Handles btnset.MouseEnter, btno.MouseEnter, btns.MouseEnter, Bn.MouseEnter, btnx.MouseEnter, Btnleft.MouseEnter, Pal2.MouseEnter

@@ -14,6 +14,27 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub RotatingTurnsThePictureAndWritesItToItsFile()
+        Dim pic = Picture("r.png", 40, 20, Color.Blue)
+        Using f = Shown()
+            Open(f, pic)
+            f.btnx.PerformClick()
+            Assert.Equal(New Size(20, 40), f.Pic1.Image.Size)
+            WaitFor(Function() Not f.FlSave.IsBusy)
+            Using b As New Bitmap(New MemoryStream(File.ReadAllBytes(pic)))
+                Assert.Equal(New Size(20, 40), b.Size)
+                Assert.Equal(Color.Red.ToArgb(), b.GetPixel(0, 39).ToArgb())
+            End Using
+            Raise(f.btnx, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))
+            WaitFor(Function() Not f.FlSave.IsBusy)
+            Using b As New Bitmap(New MemoryStream(File.ReadAllBytes(pic)))
+                Assert.Equal(New Size(40, 20), b.Size)
+                Assert.Equal(Color.Red.ToArgb(), b.GetPixel(0, 0).ToArgb())
+            End Using
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AboutShowsTitleAndVersionAndClosesOnOK()
         Dim about = APV.My.MyProject.Forms.AboutBox2
         Dim seen As String = Nothing
