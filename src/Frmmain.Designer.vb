@@ -410,7 +410,7 @@ Partial Class Frmmain
         Me.DoubleBuffered = True
         Me.Font = New System.Drawing.Font("Microsoft YaHei UI", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.KeyPreview = True
+        Me.KeyPreview = False
         Me.Location = My.MySettings.Default.location
         Me.Margin = New System.Windows.Forms.Padding(4)
         Me.MinimumSize = New System.Drawing.Size(139, 122)

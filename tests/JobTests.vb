@@ -14,6 +14,22 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub NextAndPreviousWrapAroundTheFolder()
+        Dim folder = Path.GetDirectoryName(Picture("a.png", 40, 30, Color.Green))
+        Picture("b.png", 40, 30, Color.Green, folder)
+        Picture("c.png", 40, 30, Color.Green, folder)
+        Dim p = My.Computer.FileSystem.GetFiles(folder)
+        Using f = Shown()
+            Open(f, p(0))
+            Loads(f, p(2), Sub() f.Btnleft.PerformClick())
+            Assert.Equal("已是第一张", f.lbl2.Text)
+            Loads(f, p(0), Sub() Raise(f, "OnKeyDown", New KeyEventArgs(Keys.PageDown)))
+            Loads(f, p(1), Sub() f.Bn.PerformClick())
+            Loads(f, p(0), Sub() Press(f.btno, Keys.Left))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RotatingTurnsThePictureAndWritesItToItsFile()
         Dim pic = Picture("r.png", 40, 20, Color.Blue)
         Using f = Shown()
