@@ -264,7 +264,7 @@ Public Class JobTests
 
     <Fact>
     Public Sub ClosingHidesTheWindowThenForm1EndsTheProgramWithTheLocationSaved()
-        Dim home = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        Dim home = NewFolder()
         Dim start As New ProcessStartInfo("mono", """" & New Uri(GetType(Child).Assembly.CodeBase).LocalPath & """") With {.UseShellExecute = False}
         start.EnvironmentVariables("XDG_DATA_HOME") = home
         start.EnvironmentVariables("XDG_CONFIG_HOME") = home

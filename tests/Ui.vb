@@ -45,9 +45,13 @@ Module Ui
                        End Sub)
     End Sub
 
+    Function NewFolder() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    End Function
+
     ' Saves a picture of one colour, with a red top-left pixel, in a new folder unless one is given.
     Function Picture(name As String, w As Integer, h As Integer, c As Color, Optional folder As String = Nothing) As String
-        If folder Is Nothing Then folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+        If folder Is Nothing Then folder = NewFolder()
         Dim file = Path.Combine(folder, name)
         Using b As New Bitmap(w, h)
             Using g = Graphics.FromImage(b)
