@@ -88,7 +88,11 @@ Public Class Frmmain
 
     Private Sub Pic1_LoadCompleted(sender As Object, e As AsyncCompletedEventArgs) Handles Pic1.LoadCompleted
         Try
-            fa = My.Computer.FileSystem.GetParentPath(Pic1.ImageLocation)
+            Try
+                ' A web address has no parent folder, and fa keeps the last folder.
+                fa = My.Computer.FileSystem.GetParentPath(Pic1.ImageLocation)
+            Catch
+            End Try
             Try
                 ' Property 274 is the EXIF Orientation tag. Value 6, stored little-endian as bytes
                 ' 06-00, means the picture must be turned 90° clockwise. Images without the tag
