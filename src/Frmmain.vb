@@ -136,6 +136,7 @@ Public Class Frmmain
     End Sub
 
     Private Sub Tbr1_Scroll(sender As Object, e As EventArgs) Handles Tbr1.Scroll
+        If Pic1.Image Is Nothing Then Exit Sub
         Pic1.Dock = DockStyle.None
         With Tbr1
             If .Value = 100 Then
@@ -246,7 +247,7 @@ Public Class Frmmain
     Public fa As String
 
     Private Sub clipnb_MouseDown(sender As Object, e As MouseEventArgs) Handles btnx.MouseDown
-        If e.Button = MouseButtons.Right Then
+        If e.Button = MouseButtons.Right AndAlso Pic1.Image IsNot Nothing Then
             Pic1.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
             AutoLO()
             Pic1.Refresh()
@@ -421,7 +422,7 @@ Public Class Frmmain
     End Sub
 
     Private Sub btns_MouseDown(sender As Object, e As MouseEventArgs) Handles btns.MouseDown
-        If e.Button = MouseButtons.Right Then
+        If e.Button = MouseButtons.Right AndAlso Pic1.Image IsNot Nothing Then
             Pic1.Dock = DockStyle.None
             Pic1.SetBounds((Pal1.Width - Pic1.Image.Width) \ 2, (Pal1.Height - Pic1.Image.Height) \ 2, Pic1.Image.Width, Pic1.Image.Height)
             lbl2.Text = "实际大小"
@@ -431,6 +432,7 @@ Public Class Frmmain
     Private Sub btnx_Click(sender As System.Object, e As System.EventArgs) Handles btnx.Click
         ' Left click rotates a quarter turn counter-clockwise; right click, in clipnb_MouseDown,
         ' rotates clockwise. AutoLO runs again because width and height swap.
+        If Pic1.Image Is Nothing Then Exit Sub
         Pic1.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
         AutoLO()
         Pic1.Refresh()
@@ -446,7 +448,7 @@ Public Class Frmmain
     End Sub
 
     Private Sub Frmmain_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
-        AutoLO()
+        If Pic1.Image IsNot Nothing Then AutoLO()
         ' The toolbar is capped at 1200 px, matching its MaximumSize, and is centred on wider
         ' windows.
         If Pal1.Width < 1200 Then

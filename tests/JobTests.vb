@@ -42,6 +42,16 @@ Public Class JobTests
             Dim text As New DragEventArgs(New DataObject(DataFormats.Text, second), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
             Loads(f, second, Sub() Raise(f, "OnDragDrop", text))
             Assert.Equal(New Size(50, 30), f.Pic1.Image.Size)
+            ' Text that is no picture leaves no picture set; resizing, zooming and rotating then
+            ' do nothing.
+            Raise(f, "OnDragDrop", New DragEventArgs(New DataObject(DataFormats.Text, "no picture"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None))
+            WaitFor(Function() f.Pic1.Image Is Nothing)
+            Raise(f, "OnSizeChanged", EventArgs.Empty)
+            Raise(f, "OnMouseWheel", New MouseEventArgs(MouseButtons.None, 0, 0, 0, 120))
+            Raise(f.btns, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))
+            f.btnx.PerformClick()
+            Raise(f.btnx, "OnMouseDown", New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))
+            Assert.Null(f.Pic1.Image)
         End Using
     End Sub
 
