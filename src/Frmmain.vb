@@ -258,8 +258,16 @@ Public Class Frmmain
     Private Sub FlSave_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles FlSave.DoWork
         Try
             Pic1.Image.Save(Pic1.ImageLocation)
-        Catch
+        Catch ex As Exception
+            e.Result = ex
         End Try
+    End Sub
+
+    Private Sub FlSave_RunWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles FlSave.RunWorkerCompleted
+        If e.Result IsNot Nothing Then
+            lbl2.Show()
+            lbl2.Text = "保存失败"
+        End If
     End Sub
 
     Private Sub Pal1_MouseDown(sender As Object, e As MouseEventArgs) Handles Pal1.MouseDown, Pal2.MouseDown
