@@ -246,7 +246,7 @@ Public Class Frmmain
 
     Public fa As String
 
-    Private Sub clipnb_MouseDown(sender As Object, e As MouseEventArgs) Handles btnx.MouseDown
+    Private Sub btnx_MouseDown(sender As Object, e As MouseEventArgs) Handles btnx.MouseDown
         If e.Button = MouseButtons.Right AndAlso Pic1.Image IsNot Nothing Then
             Pic1.Image.RotateFlip(RotateFlipType.Rotate90FlipNone)
             AutoLO()
@@ -283,7 +283,7 @@ Public Class Frmmain
         reduceram()
     End Sub
 
-    Private Sub Button2_Click(sender As System.Object, e As System.EventArgs) Handles btno.Click
+    Private Sub btno_Click(sender As System.Object, e As System.EventArgs) Handles btno.Click
         reduceram()
         OFD1.ShowDialog()
     End Sub
@@ -293,7 +293,7 @@ Public Class Frmmain
             If .KeyCode = Keys.Left OrElse .KeyCode = Keys.Up OrElse .KeyCode = Keys.PageUp Then Btnleft_Click(sender, e)
             If .KeyCode = Keys.Right OrElse .KeyCode = Keys.Down OrElse .KeyCode = Keys.PageDown Then Bn_Click(sender, e)
             If .Control Then
-                If .KeyCode = Keys.O Then Button2_Click(sender, e)
+                If .KeyCode = Keys.O Then btno_Click(sender, e)
                 If .KeyCode = Keys.Subtract Then
                     If Tbr1.Value > 7 Then Tbr1.Value = Tbr1.Value - 7
                     Tbr1_Scroll(sender, e)
@@ -438,7 +438,7 @@ Public Class Frmmain
     End Sub
 
     Private Sub btnx_Click(sender As System.Object, e As System.EventArgs) Handles btnx.Click
-        ' Left click rotates a quarter turn counter-clockwise; right click, in clipnb_MouseDown,
+        ' Left click rotates a quarter turn counter-clockwise; right click, in btnx_MouseDown,
         ' rotates clockwise. AutoLO runs again because width and height swap.
         If Pic1.Image Is Nothing Then Exit Sub
         Pic1.Image.RotateFlip(RotateFlipType.Rotate270FlipNone)
@@ -481,7 +481,7 @@ Public Class Frmmain
             If .KeyCode = Keys.Left OrElse .KeyCode = Keys.Up OrElse .KeyCode = Keys.PageUp Then Btnleft_Click(sender, e)
             If .KeyCode = Keys.Right OrElse .KeyCode = Keys.Down OrElse .KeyCode = Keys.PageDown Then Bn_Click(sender, e)
             If .Control Then
-                If .KeyCode = Keys.O Then Button2_Click(sender, e)
+                If .KeyCode = Keys.O Then btno_Click(sender, e)
                 If .KeyCode = Keys.Subtract Then
                     If Tbr1.Value > 7 Then Tbr1.Value = Tbr1.Value - 7
                     Tbr1_Scroll(sender, e)
