@@ -1,22 +1,22 @@
 Imports System.ComponentModel
 Public Class Frmmain
     Private Declare Auto Function SetProcessWorkingSetSize Lib "kernel32.dll" (ByVal procHandle As IntPtr, ByVal min As Int32, ByVal max As Int32) As Boolean
-    Dim mOs As Point
-    Dim md As Boolean = False
-    Public Property MOs1() As Point
+    Dim mDragOffset As Point
+    Dim mDragging As Boolean = False
+    Public Property DragOffset() As Point
         Get
-            Return mOs
+            Return mDragOffset
         End Get
         Set(ByVal Value As Point)
-            mOs = Value
+            mDragOffset = Value
         End Set
     End Property
-    Public Property Md1() As Boolean
+    Public Property Dragging() As Boolean
         Get
-            Return md
+            Return mDragging
         End Get
         Set(ByVal Value As Boolean)
-            md = Value
+            mDragging = Value
         End Set
     End Property
     Public Sub reduceram()
@@ -196,20 +196,20 @@ Public Class Frmmain
                 Pic1.Left = Pic1.Left - 10
             End If
             If e.Button = MouseButtons.Left Then
-                Me.Md1 = True
+                Me.Dragging = True
                 ' Stores the negative of the grab point plus the form origin and border. MouseMove
                 ' adds the screen cursor position to this, so the picture keeps the cursor at the
                 ' same spot it was grabbed.
-                Me.MOs1 = New System.Drawing.Point(-e.X - SystemInformation.BorderSize.Width - Me.Left, -e.Y - SystemInformation.CaptionHeight - Me.Top)
+                Me.DragOffset = New System.Drawing.Point(-e.X - SystemInformation.BorderSize.Width - Me.Left, -e.Y - SystemInformation.CaptionHeight - Me.Top)
             End If
         End If
     End Sub
 
     Private Sub Pic1_MouseMove(sender As Object, e As MouseEventArgs) Handles Pic1.MouseMove
-        If Me.Md1 Then
+        If Me.Dragging Then
             Pic1.Size = Pic1.Size
             Dim mp As Point = Control.MousePosition
-            mp.Offset(Me.MOs1)
+            mp.Offset(Me.DragOffset)
             Pic1.Location = mp
         End If
         ' e.Y is relative to Pic1, and adding Pic1.Top turns it into panel coordinates. The
@@ -226,7 +226,7 @@ Public Class Frmmain
 
     Private Sub Pic1_MouseUp(sender As Object, e As MouseEventArgs) Handles Pic1.MouseUp
         If e.Button = MouseButtons.Left Then
-            Me.Md1 = False
+            Me.Dragging = False
             Pic1.Cursor = Cursors.Default
         End If
         tmr1.Stop()
