@@ -89,8 +89,8 @@ Public Class Frmmain
     Private Sub Pic1_LoadCompleted(sender As Object, e As AsyncCompletedEventArgs) Handles Pic1.LoadCompleted
         Try
             Try
-                ' A web address has no parent folder, and fa keeps the last folder.
-                fa = My.Computer.FileSystem.GetParentPath(Pic1.ImageLocation)
+                ' A web address has no parent folder; folder then keeps the last one.
+                folder = My.Computer.FileSystem.GetParentPath(Pic1.ImageLocation)
             Catch
             End Try
             Try
@@ -244,7 +244,7 @@ Public Class Frmmain
         End Try
     End Sub
 
-    Public fa As String
+    Public folder As String
 
     Private Sub btnx_MouseDown(sender As Object, e As MouseEventArgs) Handles btnx.MouseDown
         If e.Button = MouseButtons.Right AndAlso Pic1.Image IsNot Nothing Then
@@ -330,7 +330,7 @@ Public Class Frmmain
 
     Private Sub Bn_Click(sender As Object, e As EventArgs) Handles Bn.Click
         Try
-            Dim p As Collections.ObjectModel.ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(fa)
+            Dim p As Collections.ObjectModel.ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(folder)
             Try
                 ' IndexOf returns -1 when the current image is not in the folder list, which leads
                 ' to the first file. Going past the last file throws, and the Catch wraps to the
@@ -404,7 +404,7 @@ Public Class Frmmain
 
     Private Sub Btnleft_Click(sender As System.Object, e As System.EventArgs) Handles Btnleft.Click
         Try
-            Dim p As Collections.ObjectModel.ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(fa)
+            Dim p As Collections.ObjectModel.ReadOnlyCollection(Of String) = My.Computer.FileSystem.GetFiles(folder)
             Dim currentpic As Integer = p.IndexOf(Pic1.ImageLocation)
             Dim maxpic As Integer = p.Count
             Try
