@@ -42,7 +42,7 @@ Public Class Frmmain
             Pal1.AutoScroll = False
             ' Long mode: the image is taller than the panel and more than 16:9 tall. Example:
             ' 1000x3000 gives 1000*16\9 = 1777, and 3000 > 1777.
-            If Not .Image.Height <= Pal1.Height AndAlso Not .Image.Height <= .Image.Width * 16 \ 9 Then
+            If .Image.Height > Pal1.Height AndAlso .Image.Height > .Image.Width * 16 \ 9 Then
                 .Dock = DockStyle.None
                 If .Image.Width > Pal1.Width - SystemInformation.VerticalScrollBarWidth Then
                     ' Fits the width beside the vertical scrollbar and scales the height to match.
@@ -54,7 +54,7 @@ Public Class Frmmain
                 Pal1.AutoScroll = True
                 lbl2.Text = "长图模式"
                 tip.SetToolTip(btns, "悬停：智能概览（鸟瞰图）" & vbNewLine & "左击：缩放（更改显示大小）" & vbNewLine & "右击：实际大小")
-            ElseIf Not .Image.Width <= Pal1.Width AndAlso Not .Image.Width <= .Image.Height * 21 \ 9 Then
+            ElseIf .Image.Width > Pal1.Width AndAlso .Image.Width > .Image.Height * 21 \ 9 Then
                 .Dock = DockStyle.None
                 If .Image.Height > Pal1.Height - SystemInformation.VerticalScrollBarWidth Then
                     .SetBounds(0, 0, .Image.Width * (Pal1.Height - SystemInformation.HorizontalScrollBarHeight) \ .Image.Height, Pal1.Height - SystemInformation.HorizontalScrollBarHeight)
@@ -67,7 +67,7 @@ Public Class Frmmain
             Else
                 ' With Dock Fill, the designer's Zoom size mode shrinks an oversized image into
                 ' the window. Smaller images stay at actual size, centred.
-                If Not .Image.Height <= Pal1.Height OrElse Not .Image.Width <= Pal1.Width Then
+                If .Image.Height > Pal1.Height OrElse .Image.Width > Pal1.Width Then
                     .Dock = DockStyle.Fill
                 Else
                     .Dock = DockStyle.None
@@ -191,7 +191,7 @@ Public Class Frmmain
     Private Sub Pic1_MouseDown(sender As Object, e As MouseEventArgs) Handles Pic1.MouseDown
         Tbr1.Hide()
         ' A docked picture cannot be moved, so dragging is ignored in Fill mode.
-        If Not Pic1.Dock = DockStyle.Fill Then
+        If Pic1.Dock <> DockStyle.Fill Then
             If e.Button = MouseButtons.XButton1 Then
                 Pic1.Left = Pic1.Left - 10
             End If
@@ -351,7 +351,7 @@ Public Class Frmmain
 
     Private Sub Pic1_LoadProgressChanged(sender As Object, e As ProgressChangedEventArgs) Handles Pic1.LoadProgressChanged
         ' Progress at 100 is not shown, so it does not override the mode text set after loading.
-        If Not e.ProgressPercentage = 100 Then lbl2.Text = "加载中... " & e.ProgressPercentage & "%"
+        If e.ProgressPercentage <> 100 Then lbl2.Text = "加载中... " & e.ProgressPercentage & "%"
     End Sub
 
     Private Sub lbl2_TextChanged(sender As Object, e As EventArgs) Handles lbl2.TextChanged
