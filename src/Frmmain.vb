@@ -156,7 +156,7 @@ Public Class Frmmain
                     ' Above 100, each step adds 34 percent. Examples: 101 gives 134%, 150 gives
                     ' 1800%, 200 gives 3500%.
                     lbl2.Text = .Value * 34 - 3300 & "%"
-                    Pic1.Size = New System.Drawing.Point(Pic1.Image.Width * (.Value * 34 - 3300) \ 100, Pic1.Image.Height * (.Value * 34 - 3300) \ 100)
+                    Pic1.Size = New System.Drawing.Size(Pic1.Image.Width * (.Value * 34 - 3300) \ 100, Pic1.Image.Height * (.Value * 34 - 3300) \ 100)
                     Pic1.Left = (Pal1.Width - Pic1.Width) \ 2
                     Pic1.Top = (Pal1.Height - Pic1.Height) \ 2
                 Else
